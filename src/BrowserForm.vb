@@ -24,9 +24,10 @@ Public Class BrowserForm
     Private Sub ListBox1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles filelistbox.SelectedIndexChanged, filelistbox.Click
 
         ' Image paths are the full movie path plus the combo text, e.g. "C:\m\a.avi" +
-        ' "-poster.jpg" gives "C:\m\a.avi-poster.jpg".
-        webpagebox.ImageLocation = filelistbox.SelectedItem + webpagecombo.Text
-        posterbox.ImageLocation = filelistbox.SelectedItem + postercombo.Text
+        ' "-poster.jpg" gives "C:\m\a.avi-poster.jpg". A mouse click raises both events; a box
+        ' is set only when its path changes, as setting it again during a load throws under Mono.
+        If webpagebox.ImageLocation <> filelistbox.SelectedItem + webpagecombo.Text Then webpagebox.ImageLocation = filelistbox.SelectedItem + webpagecombo.Text
+        If posterbox.ImageLocation <> filelistbox.SelectedItem + postercombo.Text Then posterbox.ImageLocation = filelistbox.SelectedItem + postercombo.Text
 
         status1.Text = filelistbox.SelectedItem
         Me.Text = filelistbox.SelectedItem
