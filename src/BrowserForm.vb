@@ -62,7 +62,7 @@ Public Class BrowserForm
     End Sub
 
     Private Sub webpagebox_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles webpagebox.Click
-        System.Diagnostics.Process.Start(filelistbox.SelectedItem)
+        If filelistbox.SelectedItem <> "" Then System.Diagnostics.Process.Start(filelistbox.SelectedItem)
     End Sub
 
     Private Sub posterbox_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles posterbox.Click
@@ -85,6 +85,6 @@ Public Class BrowserForm
     End Sub
 
     Private Sub webpagebox_DoubleClick_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles webpagebox.DoubleClick
-        System.Diagnostics.Process.Start(Path.GetDirectoryName(filelistbox.SelectedItem))
+        If filelistbox.SelectedItem <> "" Then System.Diagnostics.Process.Start(Path.GetDirectoryName(filelistbox.SelectedItem))
     End Sub
 End Class

@@ -123,6 +123,7 @@ Public Class BrowserFormTests
         Dim moviePath = Movie("a.sh")
         File.WriteAllText(moviePath, "#!/bin/sh" & vbLf & "touch """ & moviePath & ".opened""" & vbLf)
         Process.Start("chmod", "+x """ & moviePath & """").WaitForExit()
+        Raise(Find(Of PictureBox)("webpagebox"), "OnClick", EventArgs.Empty) ' no row selected yet: opens nothing
         ClickRow(0)
         Raise(Find(Of PictureBox)("webpagebox"), "OnClick", EventArgs.Empty)
         Assert.True(WaitFor(Function() File.Exists(moviePath & ".opened")))
