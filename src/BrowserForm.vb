@@ -6,7 +6,7 @@ Public Class BrowserForm
         ' A drop replaces the list instead of adding to it.
         filelistbox.Items.Clear()
 
-        Dim s() As String = e.Data.GetData("FileDrop", False)
+        Dim s() As String = e.Data.GetData(DataFormats.FileDrop, False)
 
         For i As Integer = 0 To s.Length - 1
             filelistbox.Items.Add(s(i))
