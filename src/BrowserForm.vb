@@ -1,7 +1,7 @@
 Imports System.IO
 
 Public Class BrowserForm
-    Private Sub ListBox1_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles filelistbox.DragDrop
+    Private Sub filelistbox_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles filelistbox.DragDrop
 
         ' A drop replaces the list instead of adding to it.
         filelistbox.Items.Clear()
@@ -13,7 +13,7 @@ Public Class BrowserForm
         Next
     End Sub
 
-    Private Sub ListBox1_DragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles filelistbox.DragEnter
+    Private Sub filelistbox_DragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles filelistbox.DragEnter
         If e.Data.GetDataPresent(DataFormats.FileDrop) Then
             e.Effect = DragDropEffects.All
         Else
@@ -21,7 +21,7 @@ Public Class BrowserForm
         End If
     End Sub
 
-    Private Sub ListBox1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles filelistbox.SelectedIndexChanged, filelistbox.Click
+    Private Sub filelistbox_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles filelistbox.SelectedIndexChanged, filelistbox.Click
 
         ' Image paths are the full movie path plus the combo text, e.g. "C:\m\a.avi" +
         ' "-poster.jpg" gives "C:\m\a.avi-poster.jpg". A mouse click raises both events; a box
@@ -34,7 +34,7 @@ Public Class BrowserForm
 
     End Sub
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub BrowserForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim sArg() As String
         sArg = Environment.GetCommandLineArgs
 
