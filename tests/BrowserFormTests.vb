@@ -1,5 +1,5 @@
-' One test a job of the movie browser (../../shared/NOTES.md), through BrowserForm with the
-' events raised as the program receives them. Job 8 (open the folder) is left out: Mono opens none.
+' The movie browser's jobs, through BrowserForm with the events raised as the program receives
+' them. Opening the movie's folder on a double-click is left out: Mono opens none.
 Public Class BrowserFormTests
     Implements IDisposable
 
